@@ -146,6 +146,8 @@ NextExam:
         pBar.Maximum = 0
         cmdCancel.Visible = False
         cmdStart.Visible = True
+        optFull.Enabled = True
+        optQuick.Enabled = True
         If lstFound.Items.Count > 0 Then
             cmdDelete.Enabled = True
             cmdIgnore.Enabled = True
@@ -368,9 +370,9 @@ ListDone:
                         textLine = textLine & character
                     End If
                 Else
-                    ' "|" closes an entry. Spaces and the line break carried over from the
-                    ' previous entry are removed.
-                    lstIgnore.Items.Add(Replace(Replace(textLine, " ", ""), vbNewLine, ""))
+                    ' "|" closes an entry. The line break carried over from the previous
+                    ' entry is removed.
+                    lstIgnore.Items.Add(Replace(textLine, vbNewLine, ""))
                     textLine = ""
                 End If
                 Application.DoEvents()
