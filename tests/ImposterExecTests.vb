@@ -39,12 +39,8 @@ Public Class ImposterExecTests
         Application.DoEvents()
     End Sub
 
-    Private Function Found() As String()
-        Return f.lstFound.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
-    End Function
-
-    Private Function Ignored() As String()
-        Return f.lstIgnore.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
+    Private Shared Function Texts(list As ListView) As String()
+        Return list.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
     End Function
 
     ' Runs act at the scan's first DoEvents, as a click during a running scan would.
@@ -79,7 +75,7 @@ Public Class ImposterExecTests
     Public Sub LoadListsIgnoreEntriesCheckedWithTheirSpaces()
         File.WriteAllText(listFile, "c:\my docs\notes.txt.exe|" & vbCrLf & "c:\a.doc.exe|" & vbCrLf)
         Open()
-        Assert.Equal({"c:\my docs\notes.txt.exe", "c:\a.doc.exe"}, Ignored())
+        Assert.Equal({"c:\my docs\notes.txt.exe", "c:\a.doc.exe"}, Texts(f.lstIgnore))
         Assert.All(f.lstIgnore.Items.Cast(Of ListViewItem), Sub(i) Assert.True(i.Checked))
     End Sub
 
@@ -89,7 +85,7 @@ Public Class ImposterExecTests
         File.WriteAllText(Path.Combine(drive, "c:\windows\", "sys.dll.exe"), "")
         Open()
         f.cmdStart.PerformClick()
-        Assert.Equal({C("report.doc.exe"), C("docs/notes.txt.exe")}, Found())
+        Assert.Equal({C("report.doc.exe"), C("docs/notes.txt.exe")}, Texts(f.lstFound))
         Assert.Equal({"5", "4", "2", "Scan completed."}, {f.lblLib.Text, f.lblExam.Text, f.lblThreats.Text, f.lblPath.Text})
         Assert.True(f.cmdDelete.Enabled And f.cmdIgnore.Enabled And f.optFull.Enabled And f.optQuick.Enabled)
     End Sub
@@ -101,7 +97,7 @@ Public Class ImposterExecTests
         Open()
         f.optQuick.Checked = True
         f.cmdStart.PerformClick()
-        Assert.Equal({Path.Combine(drive, "c:\windows\", "sys.dll.exe")}, Found())
+        Assert.Equal({Path.Combine(drive, "c:\windows\", "sys.dll.exe")}, Texts(f.lstFound))
         Assert.Equal("1", f.lblLib.Text)
     End Sub
 
@@ -159,12 +155,12 @@ Public Class ImposterExecTests
         f.lstFound.Items(1).Checked = False
         Answer(DialogResult.OK)
         f.cmdIgnore.PerformClick()
-        Assert.Equal({C("a.doc.exe")}, Ignored())
+        Assert.Equal({C("a.doc.exe")}, Texts(f.lstIgnore))
         Assert.Equal(C("a.doc.exe") & "|" & vbCrLf, File.ReadAllText(listFile))
-        Assert.Equal({C("docs/b.txt.exe")}, Found())
+        Assert.Equal({C("docs/b.txt.exe")}, Texts(f.lstFound))
 
         f.cmdStart.PerformClick()
-        Assert.Equal({C("docs/b.txt.exe")}, Found())
+        Assert.Equal({C("docs/b.txt.exe")}, Texts(f.lstFound))
         Assert.Equal({"2", "1"}, {f.lblExam.Text, f.lblThreats.Text})
     End Sub
 
@@ -175,7 +171,7 @@ Public Class ImposterExecTests
         f.TabControl1.SelectedIndex = 1
         f.lstIgnore.Items(0).Checked = False
         f.cmdDelList.PerformClick()
-        Assert.Equal({"c:\a.doc.exe"}, Ignored())
+        Assert.Equal({"c:\a.doc.exe"}, Texts(f.lstIgnore))
         Assert.Equal("c:\a.doc.exe|" & vbCrLf, File.ReadAllText(listFile))
 
         f.lstIgnore.Items(0).Checked = True
