@@ -141,7 +141,7 @@ NextExam:
             Application.DoEvents()
         Next
 
-        lblPath.Text = "Scan completed."
+        If cmdStart.Visible = False Then lblPath.Text = "Scan completed." Else lblPath.Text = "Scan cancelled."
         tmrRuntime.Enabled = False
         pBar.Maximum = 0
         cmdCancel.Visible = False
