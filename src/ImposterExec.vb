@@ -15,7 +15,7 @@ Public Class ImposterExec
     ''' Scans the files in strPath, then recurses into each subfolder. The matching rule is repeated
     ''' in cmdStart_Click for the root folder, so both copies must change together.
     ''' </summary>
-    Public Function SS(ByVal strPath As String) As Boolean
+    Public Function ScanFolder(ByVal strPath As String) As Boolean
         Dim strP As String
         For Each strFile As String In My.Computer.FileSystem.GetFiles(strPath)
             ' Once this runs, any runtime error in this procedure resumes at the next statement
@@ -69,7 +69,7 @@ NextExam:
 
         For Each strDirec As String In My.Computer.FileSystem.GetDirectories(strPath)
             On Error Resume Next
-            SS(strDirec)
+            ScanFolder(strDirec)
             If cmdStart.Visible = True Then Exit For
             Application.DoEvents()
         Next
@@ -133,10 +133,10 @@ NextExam:
             Application.DoEvents()
         Next
 
-        ' Files in the root are handled above. Every subfolder goes through SS.
+        ' Files in the root are handled above. Every subfolder goes through ScanFolder.
         For Each strDirec As String In My.Computer.FileSystem.GetDirectories(strPath)
             On Error Resume Next
-            SS(strDirec)
+            ScanFolder(strDirec)
             If cmdStart.Visible = True Then Exit For
             Application.DoEvents()
         Next
