@@ -355,7 +355,7 @@ ListDone:
         strP = Replace(LCase(Application.ExecutablePath), strP, "")
 
         ' The derived folder ends with "\", which is dropped before "\IgnoreList.txt" is appended.
-        If Strings.Right(strP, 1) = "\" Then strP = Strings.Left(strP, Int(Len(strP) - 1))
+        If Strings.Right(strP, 1) = "\" Then strP = Strings.Left(strP, Len(strP) - 1)
 
         If My.Computer.FileSystem.FileExists(strP + "\IgnoreList.txt") Then
             Dim txtFile As FileInfo = My.Computer.FileSystem.GetFileInfo(strP & "\IgnoreList.txt")
