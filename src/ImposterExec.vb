@@ -5,11 +5,9 @@ Public Class ImposterExec
     Dim strH As String
     Dim strM As String
     Dim strS As String
-    Dim strEnd As String
 
     Dim strFI As String
     Dim strFII As String
-    Dim strP As String
 
     ''' <summary>
     ''' Scans the files in strPath, then recurses into each subfolder. The matching rule is repeated
